@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-Partial Class MyLabelHoliday2
+Public Partial Class MyLabelHoliday2
     Inherits Label
 
     Event MyEventMouseClick()
